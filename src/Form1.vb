@@ -314,7 +314,7 @@ Public Class Form1
         If e.RowIndex > -1 And e.ColumnIndex = 0 Then
             ' Ticking a table only marks the row. A configuration row is inserted only when a
             ' column is ticked.
-            If DGV_Tabele.Rows(e.RowIndex).Cells(0).Value <> 1 Then
+            If DGV_Tabele.Rows(e.RowIndex).Cells(0).Value = 0 Then
                 DGV_Tabele.Rows(e.RowIndex).Cells(0).Value = 1
 
             Else

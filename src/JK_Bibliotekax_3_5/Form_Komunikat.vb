@@ -44,7 +44,7 @@ Public Module Form_Komunikat_Module
     ' first button, DialogResult.Cancel for the second or for the window's close box.
     ' _Ikona: 0 a question, 1 information. _Przycisk_Domyslny: the button (1 or 2) that Enter clicks.
     ' _Tresc: the message, where "|" starts a new line. A button whose text is empty is not shown,
-    ' and _Margines is the space around it. _Zamykanie shows the close box.
+    ' and _Margines is the space around it. _Zamykanie shows the close box and lets a click on the message close it.
     Public Function JK_Komunikat(ByVal _Ikona As Integer, ByVal _Przycisk_Domyslny As Integer, ByVal _Tytul As String, ByVal _Tresc As String, _
                                  ByVal _Przycisk1 As String, ByVal _Przycisk1_Margines As Integer, _
                                  ByVal _Przycisk2 As String, ByVal _Przycisk2_Margines As Integer, ByVal _Zamykanie As Boolean) As DialogResult
@@ -62,7 +62,9 @@ Public Module Form_Komunikat_Module
             okno.Button_2.Margin = New Padding(_Przycisk2_Margines)
             okno.AcceptButton = IIf(_Przycisk_Domyslny = 2, okno.Button_2, okno.Button_1)
 
+            ' Without a window manager there is no close box, so a click on the message closes it too.
             okno.ControlBox = _Zamykanie
+            If _Zamykanie Then AddHandler okno.Label_Tresc.Click, Sub() okno.Close()
 
             Return okno.ShowDialog
         End Using

@@ -40,18 +40,23 @@ Public Module Module_JK_Tabele
 
     End Function
 
-    ' Runs the statement and returns the rows of its result. A database error is shown to the user,
-    ' unless _Bez_Komunikatu, and gives an empty table. _Timeout is in seconds, 0 for no limit.
-    Private Function Wykonaj(ByVal sql As String, ByVal _Bez_Komunikatu As Boolean, ByVal _Timeout As Integer) As DataTable
+    ' Runs the statement and returns the rows of its result where _Wynik. A database error is shown
+    ' to the user, unless _Bez_Komunikatu, and gives an empty table. _Timeout is in seconds, 0 for
+    ' no limit.
+    Private Function Wykonaj(ByVal sql As String, ByVal _Bez_Komunikatu As Boolean, ByVal _Timeout As Integer, ByVal _Wynik As Boolean) As DataTable
 
         Dim dt As New DataTable
         Try
             Using polaczenie As DbConnection = Otworz_Polaczenie(), polecenie As DbCommand = polaczenie.CreateCommand
                 polecenie.CommandText = sql
                 polecenie.CommandTimeout = _Timeout
-                Using czytnik As DbDataReader = polecenie.ExecuteReader
-                    dt.Load(czytnik)
-                End Using
+                If Not _Wynik Then
+                    polecenie.ExecuteNonQuery()
+                Else
+                    Using czytnik As DbDataReader = polecenie.ExecuteReader
+                        dt.Load(czytnik)
+                    End Using
+                End If
             End Using
         Catch ex As Exception
             dt = New DataTable
@@ -69,13 +74,13 @@ Public Module Module_JK_Tabele
         If _Warunek <> "" Then sql = sql & " WHERE " & _Warunek
         If _Sortuj <> "" Then sql = sql & " ORDER BY " & _Sortuj
 
-        Return Wykonaj(sql, _Bez_Komunikatu, _Timeout)
+        Return Wykonaj(sql, _Bez_Komunikatu, _Timeout, True)
 
     End Function
 
     Public Sub Tabela_WykonajPolecenie(ByVal sql As String, ByVal _Bez_Komunikatu As Boolean, ByVal _Timeout As Integer)
 
-        Wykonaj(sql, _Bez_Komunikatu, _Timeout)
+        Wykonaj(sql, _Bez_Komunikatu, _Timeout, False)
 
     End Sub
 
@@ -85,7 +90,7 @@ Public Module Module_JK_Tabele
                                   ByVal _Bez_Komunikatu As Boolean, ByVal _Timeout As Integer) As Integer
 
         Dim dt As DataTable = Wykonaj("INSERT INTO " & _Tabela & " (" & _Pola & ") VALUES (" & _Wartosci & "); " & _
-                                      "SELECT " & _Pole_Zwrot & " FROM " & _Tabela & " WHERE " & _Pole_ID & " = SCOPE_IDENTITY()", _Bez_Komunikatu, _Timeout)
+                                      "SELECT " & _Pole_Zwrot & " FROM " & _Tabela & " WHERE " & _Pole_ID & " = SCOPE_IDENTITY()", _Bez_Komunikatu, _Timeout, True)
 
         If dt.Rows.Count = 0 Then Return 0
         Return dt.Rows(0)(0)
