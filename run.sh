@@ -20,5 +20,6 @@ if [ "$1" = start ]; then
     cd src/bin/Debug/net48
     ekran mono JK_OPT_Trigger.exe
 else
-    ekran dotnet test tests/JKOPTTrigger.Tests/JKOPTTrigger.Tests.vbproj
+    # A test that leaves a modal window open would wait forever; the timeout ends it.
+    ekran timeout 900 dotnet test tests/JKOPTTrigger.Tests/JKOPTTrigger.Tests.vbproj
 fi
