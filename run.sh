@@ -20,6 +20,7 @@ if [ "$1" = start ]; then
     cd src/bin/Debug/net48
     ekran mono JK_OPT_Trigger.exe
 else
+    dotnet build tests/JKOPTTrigger.Tests/JKOPTTrigger.Tests.vbproj
     # A test that leaves a modal window open would wait forever; the timeout ends it.
-    ekran timeout 900 dotnet test tests/JKOPTTrigger.Tests/JKOPTTrigger.Tests.vbproj
+    ekran timeout 600 dotnet test --no-build tests/JKOPTTrigger.Tests/JKOPTTrigger.Tests.vbproj
 fi
