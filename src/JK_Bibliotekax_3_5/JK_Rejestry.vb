@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Runtime.CompilerServices
-Imports Microsoft.Win32
-
 Public Module JK_Rejestry
 
     ' Writes the value under the key of the calling program's assembly in the current user's

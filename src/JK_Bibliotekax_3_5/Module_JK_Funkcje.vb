@@ -1,6 +1,3 @@
-Imports System.Security.Cryptography
-Imports System.Text
-
 Public Module Module_JK_Funkcje
 
     ' The library's own key, used where the caller gives none.

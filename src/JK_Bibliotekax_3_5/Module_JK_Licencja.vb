@@ -1,6 +1,3 @@
-Imports System.Globalization
-Imports System.Net
-
 Public Module Module_JK_Licencja
 
     Public _Czy_Wersja_Demo As Boolean = True

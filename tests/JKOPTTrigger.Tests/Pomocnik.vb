@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Starts Form1 as the program does and reaches its controls as a user does.
 Public Module Pomocnik
 

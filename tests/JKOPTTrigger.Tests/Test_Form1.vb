@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ' One test a job, through Form1 as the program's start creates it, on the SQL Server stand-in.
 Public Class Test_Form1
 
