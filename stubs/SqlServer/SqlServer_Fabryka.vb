@@ -157,19 +157,22 @@ Public Class SqlServer_Polecenie
         Return _Npgsql.CreateParameter
     End Function
 
-    Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As DbDataReader
+    ' The Npgsql command, with this command's T-SQL rewritten for PostgreSQL.
+    Private Function Przetlumaczone() As NpgsqlCommand
         _Npgsql.CommandText = SqlServer_TSQL.Tlumacz(CommandText)
-        Return _Npgsql.ExecuteReader(behavior)
+        Return _Npgsql
+    End Function
+
+    Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As DbDataReader
+        Return Przetlumaczone().ExecuteReader(behavior)
     End Function
 
     Public Overrides Function ExecuteNonQuery() As Integer
-        _Npgsql.CommandText = SqlServer_TSQL.Tlumacz(CommandText)
-        Return _Npgsql.ExecuteNonQuery
+        Return Przetlumaczone().ExecuteNonQuery
     End Function
 
     Public Overrides Function ExecuteScalar() As Object
-        _Npgsql.CommandText = SqlServer_TSQL.Tlumacz(CommandText)
-        Return _Npgsql.ExecuteScalar
+        Return Przetlumaczone().ExecuteScalar
     End Function
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
