@@ -6,6 +6,7 @@ Public Class Form_Komunikat
     Public Label_Tresc As New Label
     Public Button_1 As New Button
     Public Button_2 As New Button
+    Private przyciski As New FlowLayoutPanel
 
     Public Sub New()
         FormBorderStyle = FormBorderStyle.FixedDialog
@@ -13,8 +14,6 @@ Public Class Form_Komunikat
         MinimizeBox = False
         MaximizeBox = False
         ShowInTaskbar = False
-        AutoSize = True
-        AutoSizeMode = AutoSizeMode.GrowAndShrink
 
         PictureBox_Ikona.Location = New Point(12, 12)
         PictureBox_Ikona.Size = New Size(32, 32)
@@ -22,7 +21,6 @@ Public Class Form_Komunikat
         Label_Tresc.AutoSize = True
         Label_Tresc.MaximumSize = New Size(420, 0)
 
-        Dim przyciski As New FlowLayoutPanel
         przyciski.Dock = DockStyle.Bottom
         przyciski.AutoSize = True
         przyciski.FlowDirection = FlowDirection.RightToLeft
@@ -34,6 +32,12 @@ Public Class Form_Komunikat
         Controls.Add(PictureBox_Ikona)
         Controls.Add(Label_Tresc)
         Controls.Add(przyciski)
+    End Sub
+
+    ' The window holds the whole message and, docked below it, the buttons that are shown.
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        ClientSize = New Size(Math.Max(Label_Tresc.Right, przyciski.PreferredSize.Width) + 12, Math.Max(Label_Tresc.Bottom, PictureBox_Ikona.Bottom) + 12 + przyciski.PreferredSize.Height)
+        MyBase.OnLoad(e)
     End Sub
 
 End Class
@@ -61,6 +65,7 @@ Public Module Form_Komunikat_Module
             okno.Button_2.Visible = _Przycisk2 <> ""
             okno.Button_2.Margin = New Padding(_Przycisk2_Margines)
             okno.AcceptButton = IIf(_Przycisk_Domyslny = 2, okno.Button_2, okno.Button_1)
+            okno.ActiveControl = okno.AcceptButton
 
             ' Without a window manager there is no close box, so a click on the message closes it too.
             okno.ControlBox = _Zamykanie

@@ -210,10 +210,4 @@ Public Class Test_Form1
         f.Close()
     End Sub
 
-    ' A logged change, days from today, written as the trigger writes it.
-    Private Sub Zmiana(ByVal tabela As String, ByVal kolumna As String, ByVal dni As Integer, ByVal ope As Integer, ByVal wold As String, ByVal wnew As String)
-        Tabela_WykonajPolecenie("INSERT INTO dbo.JK_OPT_Trigger_Wartosci (JK_OPT_Trigger_Wartosci_Tabela, JK_OPT_Trigger_Wartosci_Kolumna, JK_OPT_Trigger_Wartosci_Data, JK_OPT_Trigger_Wartosci_Operator, JK_OPT_Trigger_Wartosci_Wold, JK_OPT_Trigger_Wartosci_Wnew, JK_OPT_Trigger_Wartosci_rowID) " &
-                                "SELECT N'" & tabela & "', N'" & kolumna & "', DATEADD(DAY, " & dni & ", GETDATE()), " & ope & ", N'" & wold & "', N'" & wnew & "', 1", False, 0)
-    End Sub
-
 End Class

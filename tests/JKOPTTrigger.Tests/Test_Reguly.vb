@@ -33,4 +33,66 @@ Public Class Test_Reguly
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub Komunikat_pokazuje_cala_tresc_z_przyciskami_pod_nia_a_fokus_ma_domyslny()
+        Dim f As Form1 = Uruchom()
+        Obserwuj("TwrKarty", "twr_cena")
+        Kliknij(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TwrKarty"), 1)
+        Dim bledy As New List(Of String)
+        Dim zegar As New Timer With {.Interval = 50}
+        AddHandler zegar.Tick, Sub()
+                                   Dim okno As Form_Komunikat = Application.OpenForms.OfType(Of Form_Komunikat).FirstOrDefault(Function(o) o.Visible)
+                                   If okno Is Nothing Then Exit Sub
+                                   zegar.Stop()
+                                   Dim tresc As Rectangle = okno.RectangleToClient(okno.Label_Tresc.RectangleToScreen(okno.Label_Tresc.ClientRectangle))
+                                   If Not okno.ClientRectangle.Contains(tresc) Then bledy.Add("treść")
+                                   For Each przycisk As Button In {okno.Button_1, okno.Button_2}.Where(Function(p) p.Visible)
+                                       Dim miejsce As Rectangle = okno.RectangleToClient(przycisk.RectangleToScreen(przycisk.ClientRectangle))
+                                       If Not okno.ClientRectangle.Contains(miejsce) Or miejsce.Top < tresc.Bottom Then bledy.Add(przycisk.Text)
+                                   Next
+                                   ' Enter clicks the button that has the focus.
+                                   If okno.Button_1.Visible And okno.ActiveControl IsNot okno.Button_1 Then bledy.Add("fokus")
+                                   okno.Close()
+                               End Sub
+
+        zegar.Start()
+        Kliknij(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_cena"), 0)
+        Assert.Empty(bledy)
+
+        ' The copy message has no buttons.
+        Zmiana("TwrKarty", "twr_cena", 0, 2, "349.00", "399.00")
+        Kliknij(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TwrKarty"), 1)
+        zegar.Start()
+        f.Button_kopiuj_do_schowka.PerformClick()
+        zegar.Dispose()
+        Assert.Empty(bledy)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Pole_wyboru_z_liczba_ma_znacznik_gdy_nie_jest_zerem_i_miesci_sie_w_kolumnie()
+        Dim f As Form1 = Uruchom()
+        Obserwuj("TwrKarty", "twr_cena")
+        f.Button_FiltrujKasuj1.PerformClick()
+        Dim twr As Integer = Wiersz(f.DGV_Tabele, "TwrKarty")
+        Kliknij(f.DGV_Tabele, twr, 1)
+        Kliknij(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_nazwa"), 0)
+
+        Assert.True(Ciemne(f.DGV_Tabele, twr) > Ciemne(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TraNag")))
+        Assert.True(Ciemne(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_nazwa")) > Ciemne(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_kod")))
+        Assert.Equal(1, f.DGV_Kolumny.Rows(Wiersz(f.DGV_Kolumny, "twr_nazwa")).Cells(0).Value)
+        Assert.InRange(f.DGV_Tabele.Columns(0).Width, 20, 100)
+        Assert.InRange(f.DGV_Kolumny.Columns(0).Width, 20, 100)
+        f.Close()
+    End Sub
+
+    ' The dark pixels of a row's check-box cell as the grid draws it.
+    Private Function Ciemne(ByVal dgv As DataGridView, ByVal wiersz As Integer) As Integer
+        Using obraz As New Bitmap(dgv.Width, dgv.Height)
+            dgv.DrawToBitmap(obraz, New Rectangle(0, 0, dgv.Width, dgv.Height))
+            Dim komorka As Rectangle = dgv.GetCellDisplayRectangle(0, wiersz, False)
+            Return Enumerable.Range(komorka.Left, komorka.Width).Sum(Function(x) Enumerable.Range(komorka.Top, komorka.Height).Count(Function(y) obraz.GetPixel(x, y).GetBrightness < 0.3))
+        End Using
+    End Function
+
 End Class
