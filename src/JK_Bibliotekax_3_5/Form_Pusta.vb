@@ -19,10 +19,11 @@ Public Class Form_Pusta
             For Each dziecko As Control In kontrolka.Controls
                 kontrolki.Enqueue(dziecko)
             Next
-            If TypeOf kontrolka Is DataGridView Then
-                AddHandler CType(kontrolka, DataGridView).CellMouseDown, AddressOf Zaznacz_Wiersz
-                AddHandler CType(kontrolka, DataGridView).CellPainting, AddressOf Rysuj_Zaznaczenie
-                For Each kolumna As DataGridViewColumn In CType(kontrolka, DataGridView).Columns
+            Dim siatka As DataGridView = TryCast(kontrolka, DataGridView)
+            If siatka IsNot Nothing Then
+                AddHandler siatka.CellMouseDown, AddressOf Zaznacz_Wiersz
+                AddHandler siatka.CellPainting, AddressOf Rysuj_Zaznaczenie
+                For Each kolumna As DataGridViewColumn In siatka.Columns
                     ' Mono's automatic sizing shrinks a check-box column below its box but keeps
                     ' MinimumWidth, here the width that Mono's check-box cell prefers.
                     If TypeOf kolumna Is DataGridViewCheckBoxColumn Then

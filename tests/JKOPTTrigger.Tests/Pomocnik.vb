@@ -31,21 +31,28 @@ Public Module Pomocnik
         Application.DoEvents()
     End Sub
 
-    ' Runs the action and answers the JK_Komunikat that it shows by clicking the button with the
-    ' text given, or by closing the window where it is "". Returns the message shown.
-    Public Function Odpowiedz(ByVal przycisk As String, ByVal akcja As Action) As String
-        Dim tresc As String = Nothing
+    ' Runs the action and hands the JK_Komunikat that it shows to obsluga, which closes it.
+    Public Sub Przy_Komunikacie(ByVal akcja As Action, ByVal obsluga As Action(Of Form_Komunikat))
         Dim zegar As New Timer With {.Interval = 50}
         AddHandler zegar.Tick, Sub()
                                    Dim okno As Form_Komunikat = Application.OpenForms.OfType(Of Form_Komunikat).FirstOrDefault(Function(o) o.Visible)
                                    If okno Is Nothing Then Exit Sub
                                    zegar.Stop()
-                                   tresc = okno.Label_Tresc.Text
-                                   If przycisk = "" Then okno.Close() Else If okno.Button_1.Text = przycisk Then okno.Button_1.PerformClick() Else okno.Button_2.PerformClick()
+                                   obsluga(okno)
                                End Sub
         zegar.Start()
         akcja()
         zegar.Dispose()
+    End Sub
+
+    ' Runs the action and answers the JK_Komunikat that it shows by clicking the button with the
+    ' text given, or by closing the window where it is "". Returns the message shown.
+    Public Function Odpowiedz(ByVal przycisk As String, ByVal akcja As Action) As String
+        Dim tresc As String = Nothing
+        Przy_Komunikacie(akcja, Sub(okno)
+                                    tresc = okno.Label_Tresc.Text
+                                    If przycisk = "" Then okno.Close() Else If okno.Button_1.Text = przycisk Then okno.Button_1.PerformClick() Else okno.Button_2.PerformClick()
+                                End Sub)
         Return tresc
     End Function
 

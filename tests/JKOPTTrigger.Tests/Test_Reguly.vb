@@ -39,32 +39,25 @@ Public Class Test_Reguly
         Obserwuj("TwrKarty", "twr_cena")
         Kliknij(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TwrKarty"), 1)
         Dim bledy As New List(Of String)
-        Dim zegar As New Timer With {.Interval = 50}
-        AddHandler zegar.Tick, Sub()
-                                   Dim okno As Form_Komunikat = Application.OpenForms.OfType(Of Form_Komunikat).FirstOrDefault(Function(o) o.Visible)
-                                   If okno Is Nothing Then Exit Sub
-                                   zegar.Stop()
-                                   Dim tresc As Rectangle = okno.RectangleToClient(okno.Label_Tresc.RectangleToScreen(okno.Label_Tresc.ClientRectangle))
-                                   If Not okno.ClientRectangle.Contains(tresc) Then bledy.Add("treść")
-                                   For Each przycisk As Button In {okno.Button_1, okno.Button_2}.Where(Function(p) p.Visible)
-                                       Dim miejsce As Rectangle = okno.RectangleToClient(przycisk.RectangleToScreen(przycisk.ClientRectangle))
-                                       If Not okno.ClientRectangle.Contains(miejsce) Or miejsce.Top < tresc.Bottom Then bledy.Add(przycisk.Text)
-                                   Next
-                                   ' Enter clicks the button that has the focus.
-                                   If okno.Button_1.Visible And okno.ActiveControl IsNot okno.Button_1 Then bledy.Add("fokus")
-                                   okno.Close()
-                               End Sub
+        Dim sprawdz As Action(Of Form_Komunikat) = Sub(okno)
+                                                       Dim tresc As Rectangle = okno.RectangleToClient(okno.Label_Tresc.RectangleToScreen(okno.Label_Tresc.ClientRectangle))
+                                                       If Not okno.ClientRectangle.Contains(tresc) Then bledy.Add("treść")
+                                                       For Each przycisk As Button In {okno.Button_1, okno.Button_2}.Where(Function(p) p.Visible)
+                                                           Dim miejsce As Rectangle = okno.RectangleToClient(przycisk.RectangleToScreen(przycisk.ClientRectangle))
+                                                           If Not okno.ClientRectangle.Contains(miejsce) Or miejsce.Top < tresc.Bottom Then bledy.Add(przycisk.Text)
+                                                       Next
+                                                       ' Enter clicks the button that has the focus.
+                                                       If okno.Button_1.Visible And okno.ActiveControl IsNot okno.Button_1 Then bledy.Add("fokus")
+                                                       okno.Close()
+                                                   End Sub
 
-        zegar.Start()
-        Kliknij(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_cena"), 0)
+        Przy_Komunikacie(Sub() Kliknij(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_cena"), 0), sprawdz)
         Assert.Empty(bledy)
 
         ' The copy message has no buttons.
         Zmiana("TwrKarty", "twr_cena", 0, 2, "349.00", "399.00")
         Kliknij(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TwrKarty"), 1)
-        zegar.Start()
-        f.Button_kopiuj_do_schowka.PerformClick()
-        zegar.Dispose()
+        Przy_Komunikacie(Sub() f.Button_kopiuj_do_schowka.PerformClick(), sprawdz)
         Assert.Empty(bledy)
         f.Close()
     End Sub
@@ -76,11 +69,12 @@ Public Class Test_Reguly
         f.Button_FiltrujKasuj1.PerformClick()
         Dim twr As Integer = Wiersz(f.DGV_Tabele, "TwrKarty")
         Kliknij(f.DGV_Tabele, twr, 1)
-        Kliknij(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_nazwa"), 0)
+        Dim nazwa As Integer = Wiersz(f.DGV_Kolumny, "twr_nazwa")
+        Kliknij(f.DGV_Kolumny, nazwa, 0)
 
         Assert.True(Ciemne(f.DGV_Tabele, twr) > Ciemne(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TraNag")))
-        Assert.True(Ciemne(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_nazwa")) > Ciemne(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_kod")))
-        Assert.Equal(1, f.DGV_Kolumny.Rows(Wiersz(f.DGV_Kolumny, "twr_nazwa")).Cells(0).Value)
+        Assert.True(Ciemne(f.DGV_Kolumny, nazwa) > Ciemne(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_kod")))
+        Assert.Equal(1, f.DGV_Kolumny.Rows(nazwa).Cells(0).Value)
         Assert.InRange(f.DGV_Tabele.Columns(0).Width, 20, 100)
         Assert.InRange(f.DGV_Kolumny.Columns(0).Width, 20, 100)
         f.Close()
