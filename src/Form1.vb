@@ -56,6 +56,7 @@ Public Class Form1
 
         Dim sql As String = ""
         sql = objStreamReader.ReadToEnd
+        objStreamReader.Close()
 
         Dim pole As String = ""
         pole = ""
@@ -204,8 +205,9 @@ Public Class Form1
 
         If TextBox_Szukaj3.Text.Trim.Trim <> "" Then
             Dim szukaj As String = TextBox_Szukaj3.Text.Trim.Trim.Replace("'", "''")
-            where = " and (JK_OPT_Trigger_Wartosci_Data like '%" + szukaj + "%' or "
-            where = where + " JK_OPT_Trigger_Wartosci_Operator like '%" + szukaj + "%' or "
+            ' The date and the operator are searched as the grid shows them.
+            where = " and (format(JK_OPT_Trigger_Wartosci_Data, 'yyyy-MM-dd HH:mm:ss') like '%" + szukaj + "%' or "
+            where = where + " " & _Serwer_Konfiguracja & ".CDN.Operatorzy.Ope_Nazwisko like '%" + szukaj + "%' or "
             where = where + " JK_OPT_Trigger_Wartosci_Wold like '%" + szukaj + "%' or "
             where = where + " JK_OPT_Trigger_Wartosci_Wnew like '%" + szukaj + "%' ) "
         End If
@@ -447,11 +449,16 @@ Public Class Form1
 
             Dim dtK As DataTable = Tabela_Select("JK_OPT_Trigger_CFG_Kolumna", "JK_OPT_Trigger_CFG", "JK_OPT_Trigger_CFG_Tabela = N'" & rt("JK_OPT_Trigger_CFG_Tabela") & "'", "JK_OPT_Trigger_CFG_Kolumna", False, 0)
 
-            ' Each configured table needs a primary key, because dt_id.Rows(0) is read below.
+            ' A table without a primary key gets no trigger, because dt_id.Rows(0) is read below.
             ' top(1) takes one key column even when the key has several.
             Dim dt_id As DataTable = Tabela_Select("top(1) ccu.COLUMN_NAME", "INFORMATION_SCHEMA.TABLE_CONSTRAINTS AS tc INNER JOIN " & _
                                              "INFORMATION_SCHEMA.CONSTRAINT_COLUMN_USAGE AS ccu ON " & _
                                              "tc.CONSTRAINT_NAME = ccu.CONSTRAINT_NAME", "(tc.CONSTRAINT_TYPE = 'Primary Key') AND (tc.TABLE_NAME = N'" & rt("JK_OPT_Trigger_CFG_Tabela") & "')", "", False, 0)
+
+            If dt_id.Rows.Count = 0 Then
+                dodajopis("#CTabela nie ma klucza głównego, kontrola pominięta!")
+                Continue For
+            End If
 
             Dim dt_ope As DataTable = Tabela_Select("COLUMN_NAME", "INFORMATION_SCHEMA.COLUMNS", "(TABLE_NAME = N'" & rt("JK_OPT_Trigger_CFG_Tabela") & "') AND (COLUMN_NAME LIKE N'%OpeModID')", "", False, 0)
 
@@ -551,7 +558,9 @@ Public Class Form1
         DGV_Zapisy.SelectAll()
         ' The header row is included so the pasted data keeps its column titles.
         DGV_Zapisy.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
-        Clipboard.SetDataObject(Me.DGV_Zapisy.GetClipboardContent())
+        ' An empty grid has no content to copy, and then the clipboard is emptied.
+        Dim zawartosc As DataObject = Me.DGV_Zapisy.GetClipboardContent()
+        If zawartosc Is Nothing Then Clipboard.Clear() Else Clipboard.SetDataObject(zawartosc)
         DGV_Zapisy.MultiSelect = False
         DGV_Zapisy.ClearSelection()
 

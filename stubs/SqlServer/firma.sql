@@ -16,3 +16,7 @@ INSERT INTO "CDN"."KntKarty" VALUES (1, 'ALFA', 'Alfa Sp. z o.o.', 'Kraków', 1)
 -- A table without an OpeModID column: its changes record no operator.
 CREATE TABLE "CDN"."TraNag" (trn_trnid int PRIMARY KEY, trn_numer varchar(30), trn_data date, trn_wartosc numeric(12,2));
 INSERT INTO "CDN"."TraNag" VALUES (1, 'FS-1/2026', '2026-11-02', 1200.00), (2, 'FS-2/2026', '2026-11-20', 455.90);
+
+-- A table without a primary key: no trigger can pair its old and new rows.
+CREATE TABLE "CDN"."BezKlucza" (bez_id int, bez_opis varchar(40));
+INSERT INTO "CDN"."BezKlucza" VALUES (1, 'Pierwszy');

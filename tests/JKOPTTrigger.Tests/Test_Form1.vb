@@ -11,7 +11,7 @@ Public Class Test_Form1
         Assert.Contains("wersja demo", f.Text)
         Assert.NotNull(Registry.CurrentUser.OpenSubKey("Software\JK_OPT_Trigger").GetValue("Parametry2"))
         Assert.Equal(0, Liczba("JK_OPT_Trigger_Wartosci", ""))
-        Assert.Equal({"KntKarty", "TraNag", "TwrKarty", "operatorzy"}, Wartosci(f.DGV_Tabele, "DGV_Tabele_Tabela").OrderBy(Function(t) t, StringComparer.Ordinal))
+        Assert.Equal({"BezKlucza", "KntKarty", "TraNag", "TwrKarty", "operatorzy"}, Wartosci(f.DGV_Tabele, "DGV_Tabele_Tabela").OrderBy(Function(t) t, StringComparer.Ordinal))
         Assert.True(f.DGV_Tabele.Rows(0).Selected)
         Dim tabela As String = f.DGV_Tabele.Rows(0).Cells(1).Value
         Assert.Equal(Tabela_Select("COLUMN_NAME", "INFORMATION_SCHEMA.COLUMNS", "TABLE_NAME = N'" & tabela & "'", "COLUMN_NAME", False, 0).Rows.Cast(Of DataRow).Select(Function(r) r(0)), Wartosci(f.DGV_Kolumny, "DGV_Kolumny_Kolumna"))
@@ -35,12 +35,12 @@ Public Class Test_Form1
 
         f.Button_FiltrujKasuj1.PerformClick()
         Assert.Equal("", szukaj.Text)
-        Assert.Equal(4, f.DGV_Tabele.RowCount)
+        Assert.Equal(5, f.DGV_Tabele.RowCount)
 
         ' A filter of spaces alone is no filter.
         szukaj.Text = "   "
         f.Button_Filtruj1.PerformClick()
-        Assert.Equal(4, f.DGV_Tabele.RowCount)
+        Assert.Equal(5, f.DGV_Tabele.RowCount)
 
         Obserwuj("TraNag", "trn_numer")
         f.Button_tabele_z_kontrola.PerformClick()
@@ -119,15 +119,18 @@ Public Class Test_Form1
         Obserwuj("TraNag", "trn_numer")
         Obserwuj("TwrKarty", "twr_cena")
         Obserwuj("TwrKarty", "twr_nazwa")
+        Obserwuj("BezKlucza", "bez_opis")
         f.Form_Status.RichTextBox_Opis.Clear()
 
         f.Button_Generuj.PerformClick()
 
-        ' The trigger of a table no longer watched is gone; the demo stops at the second column.
+        ' The trigger of a table no longer watched is gone, a table without a primary key gets none
+        ' and the demo stops at the second column.
         Assert.Equal({"JK_Trigger_TraNag", "JK_Trigger_TwrKarty"}, Tabela_Select("name", "sys.objects", "type = 'TR'", "name", False, 0).Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Dim opis As RichTextBox = f.Form_Status.RichTextBox_Opis
         Assert.True(f.Form_Status.Visible)
         Assert.Contains("kasowanie kontroli: KntKarty", opis.Text)
+        Assert.Contains("tabela: BezKlucza" & vbLf & "Tabela nie ma klucza głównego, kontrola pominięta!" & vbLf & "     tabela: TraNag", opis.Text.Replace(vbCr, ""))
         Assert.Contains("tabela: TraNag" & vbLf & "          kolumna: trn_numer" & vbLf & "     tabela: TwrKarty" & vbLf & "          kolumna: twr_cena" & vbLf & "Wersja DEMO pozwala na ustalenie kontroli tylko dla 2 kolumn!", opis.Text.Replace(vbCr, ""))
         opis.Select(opis.Text.IndexOf("Wersja DEMO"), 5)
         Assert.Equal(Color.Red.ToArgb, opis.SelectionColor.ToArgb)
@@ -199,9 +202,15 @@ Public Class Test_Form1
     <Fact>
     Public Sub Kopiuj_do_schowka_z_naglowkami()
         Dim f As Form1 = Uruchom()
-        Zmiana("TwrKarty", "twr_cena", 0, 2, "349.00", "399.00")
         Kliknij(f.DGV_Tabele, Wiersz(f.DGV_Tabele, "TwrKarty"), 1)
 
+        ' An empty list empties the clipboard.
+        Clipboard.SetText("stare")
+        Assert.Contains("Skopiowano do schowka", Odpowiedz("", Sub() f.Button_kopiuj_do_schowka.PerformClick()))
+        Assert.Equal("", Clipboard.GetText)
+
+        Zmiana("TwrKarty", "twr_cena", 0, 2, "349.00", "399.00")
+        f.Button_Filtruj3.PerformClick()
         Assert.Contains("Skopiowano do schowka", Odpowiedz("", Sub() f.Button_kopiuj_do_schowka.PerformClick()))
         Dim schowek As String = Clipboard.GetText
         Assert.Contains("Data i godzina", schowek)
