@@ -59,7 +59,6 @@ Public Class Form1
         objStreamReader.Close()
 
         Dim pole As String = ""
-        pole = ""
         ' The script from sql.txt runs inside a begin/end block, so it must be plain statements
         ' without GO separators. It runs only when JK_OPT_Trigger_Wartosci does not exist yet.
         pole = pole + "IF not EXISTS (SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[JK_OPT_Trigger_Wartosci]') AND type in (N'U'))" & vbNewLine
@@ -203,8 +202,8 @@ Public Class Form1
 
         Dim where As String = ""
 
-        If TextBox_Szukaj3.Text.Trim.Trim <> "" Then
-            Dim szukaj As String = TextBox_Szukaj3.Text.Trim.Trim.Replace("'", "''")
+        If TextBox_Szukaj3.Text.Trim <> "" Then
+            Dim szukaj As String = TextBox_Szukaj3.Text.Trim.Replace("'", "''")
             ' The date and the operator are searched as the grid shows them.
             where = " and (format(JK_OPT_Trigger_Wartosci_Data, 'yyyy-MM-dd HH:mm:ss') like '%" + szukaj + "%' or "
             where = where + " " & _Serwer_Konfiguracja & ".CDN.Operatorzy.Ope_Nazwisko like '%" + szukaj + "%' or "
