@@ -76,7 +76,7 @@ Public Module SqlServer_TSQL
             kod = "DO $jk$ BEGIN" & vbNewLine & kod & vbNewLine & "END $jk$"
         End If
 
-        Return Regex.Replace(kod, _Znacznik & "(\d+)" & _Znacznik, Function(m) napisy(CInt(m.Groups(1).Value)))
+        Return Regex.Replace(kod, _Znacznik & "(\d+)" & _Znacznik, Function(m) napisy(m.Groups(1).Value))
 
     End Function
 
