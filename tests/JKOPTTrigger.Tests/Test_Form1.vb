@@ -1,4 +1,4 @@
-' One test a job, through Form1 as the program's start creates it, on the SQL Server stand-in.
+' The program's tasks, each through Form1 as the program's start creates it, on the SQL Server stand-in.
 Public Class Test_Form1
 
     <Fact>
@@ -170,11 +170,11 @@ Public Class Test_Form1
         Assert.Contains("twr_nazwa", Wartosci(zapisy, "JK_OPT_Trigger_Wartosci_Kolumna"))
 
         ' Wybrana kolumna
-        CType(Kontrolka(f, "RadioButton1"), RadioButton).Checked = True
+        Kontrolka(f, "RadioButton1").Checked = True
         Kliknij(f.DGV_Kolumny, Wiersz(f.DGV_Kolumny, "twr_nazwa"), 1)
         Assert.False(zapisy.Columns("JK_OPT_Trigger_Wartosci_Kolumna").Visible)
         Assert.Equal({"Krzesło obrotowe"}, Wartosci(zapisy, "DGV_Zapisy_Wnew"))
-        CType(Kontrolka(f, "RadioButton2"), RadioButton).Checked = True
+        Kontrolka(f, "RadioButton2").Checked = True
 
         ' The dates bound the list, and Do is kept no earlier than Od.
         od.Value = Now.AddDays(-50)
