@@ -56,16 +56,6 @@ $$;
 
 CREATE FUNCTION sys.scope_identity() RETURNS bigint LANGUAGE sql AS $$ SELECT lastval() $$;
 
--- LIKE between an int or a datetime and text: SQL Server converts the value to text first, a
--- datetime as 'Mon dd yyyy hh:miAM'. The rewrite of LIKE makes these ILIKE.
-CREATE FUNCTION sys.like_liczba(int, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS $$ SELECT $1::text ILIKE $2 $$;
-CREATE OPERATOR sys.~~* (LEFTARG = int, RIGHTARG = text, FUNCTION = sys.like_liczba);
-
-CREATE FUNCTION sys.like_data(timestamp, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS $$
-    SELECT (to_char($1, 'Mon ') || lpad(to_char($1, 'FMDD'), 2) || to_char($1, ' YYYY ') || lpad(to_char($1, 'FMHH12'), 2) || to_char($1, ':MIAM')) ILIKE $2
-$$;
-CREATE OPERATOR sys.~~* (LEFTARG = timestamp, RIGHTARG = text, FUNCTION = sys.like_data);
-
 -- DROP TRIGGER schema.name: drops the trigger from its table, and its function.
 CREATE FUNCTION sys.drop_trigger(schemat text, nazwa text) RETURNS void LANGUAGE plpgsql AS $$
 DECLARE
